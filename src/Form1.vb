@@ -1,6 +1,7 @@
 Public Class Form1
     Dim aboard As New Board(0, 0, 560, 420)
     Dim aplayer As New player(10, 406, 20, Color.White)
+    Dim music As New Microsoft.VisualBasic.Devices.Audio
     Private Sub Btnbaord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnbaord.Click
         Dim agraphicsobject As Graphics
         ' Drawing through CreateGraphics is not kept and disappears when the picture box repaints.
@@ -37,7 +38,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        music.Play("C:\Documents and Settings\Administrator\Desktop\Game2!!!\Pirates1.wav")
+        music.Play(IO.Path.Combine(Application.StartupPath, "Pirates1.wav"))
         ' Without Randomize, Rnd repeats the same roll sequence every run.
         Randomize()
         Txtrolled.Text = 0

@@ -141,7 +141,7 @@ Public Class player
             x = 35
             level = 3
             Form1.txtlevel.Text = CStr(level)
-            MsgBox("You've reached level 2 you know have to asnwer x Questions, playing for 30 gold", vbExclamation + vbOKOnly, "Level 3 Reached!")
+            MsgBox("You've reached level 3 you know have to asnwer x Questions, playing for 30 gold", vbExclamation + vbOKOnly, "Level 3 Reached!")
             aboard.Draw(g)
             Draw(g)
         End If
