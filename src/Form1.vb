@@ -38,7 +38,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        music.Play(IO.Path.Combine(Application.StartupPath, "Pirates1.wav"))
+        music.Play(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pirates1.wav"))
         ' Without Randomize, Rnd repeats the same roll sequence every run.
         Randomize()
         Txtrolled.Text = 0
