@@ -28,6 +28,8 @@ Public Class Board
         g.DrawRectangle(myPen, rec)
         ' Fills a rectangle with the solid brush of black
         g.FillRectangle(myBrush, rec)
+        myPen.Dispose()
+        myBrush.Dispose()
 
         'Draws the lines on the board
         Dim wall As New Pen(Color.White, 3)
@@ -39,6 +41,7 @@ Public Class Board
         g.DrawLine(wall, 280, 0, 280, 420)
         g.DrawLine(wall, 420, 0, 420, 420)
         g.DrawLine(wall, 140, 0, 140, 420)
+        wall.Dispose()
 
         'Draws the doors
         Dim door0 As New door(135, 380, 10, 40)

@@ -34,6 +34,8 @@ Public Class door
         Dim rec As New Rectangle(x, y, width, height)
         g.DrawRectangle(myPen, rec)
         g.FillRectangle(myBrush, rec)
+        myPen.Dispose()
+        myBrush.Dispose()
     End Sub
     Public Sub Draw2(ByVal g As Graphics)
         Dim myPen As New Pen(Color.Black, 1.0)
@@ -41,6 +43,8 @@ Public Class door
         Dim rec As New Rectangle(x, y, width, height)
         g.DrawRectangle(myPen, rec)
         g.FillRectangle(myBrush, rec)
+        myPen.Dispose()
+        myBrush.Dispose()
     End Sub
     Public Sub Goldendoor(ByVal g As Graphics)
         Dim myPen As New Pen(Color.Black, 1.0)
@@ -48,6 +52,8 @@ Public Class door
         Dim rec As New Rectangle(x, y, width, height)
         g.DrawRectangle(myPen, rec)
         g.FillRectangle(myBrush, rec)
+        myPen.Dispose()
+        myBrush.Dispose()
     End Sub
     Public Sub Trapdoor(ByVal g As Graphics)
         Dim myPen As New Pen(Color.Black, 1.0)
@@ -55,5 +61,7 @@ Public Class door
         Dim rec As New Rectangle(x, y, width, height)
         g.DrawRectangle(myPen, rec)
         g.FillRectangle(myBrush, rec)
+        myPen.Dispose()
+        myBrush.Dispose()
     End Sub
 End Class

@@ -8,6 +8,7 @@ Public Class Form1
         agraphicsobject = Pic1.CreateGraphics
         aboard.Draw(agraphicsobject)
         aplayer.Draw(agraphicsobject)
+        agraphicsobject.Dispose()
     End Sub
 
     Private Sub Btnrestart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -24,6 +25,7 @@ Public Class Form1
         ' The roll is scaled by 20 before moving, so a roll of 3 passes 60.
         aplayer.move(agraphicsobject, arandom * 20, aboard)
         aplayer.Draw(agraphicsobject)
+        agraphicsobject.Dispose()
         If txtlevel.Text = 0 Then
             txtlevel.Text = 1
         End If

@@ -13,7 +13,7 @@ Public Class player
         x = xval
         y = yval
         d = diameter
-        colour = Color.White
+        colour = c
         zoneid = 1
     End Sub
 
@@ -28,6 +28,8 @@ Public Class player
         R = New Rectangle(CInt(x - dd), CInt(y - dd), d, d)
         g.DrawEllipse(p, R)
         g.FillEllipse(b, R)
+        p.Dispose()
+        b.Dispose()
     End Sub
     ''' <summary>
     ''' Redraws the board and moves the token by the rolled distance. It then handles the golden
