@@ -39,7 +39,6 @@ Public Class player
     Public Sub move(g As Graphics, distance As Short, aboard As Board)
         Dim lev As Short
         Dim Goldendisplay As String
-        Dim DialogResult As String
         ' Reseeds Rnd from the system timer on every move.
         Randomize()
         aboard.Draw(g)
@@ -99,8 +98,7 @@ Public Class player
                 Form1.Txttreasure.Text += 100
                 MsgBox("You got it right!", vbOKOnly, "Golden Question")
                 MsgBox("You Scored " & Form1.Txttreasure.Text & " Gold!", vbOKOnly, "Golden Question")
-                DialogResult = "Play Again?"
-                Goldendisplay = MsgBox(DialogResult, vbQuestion + vbYesNo, "Would you like to play again?")
+                Goldendisplay = MsgBox("Play Again?", vbQuestion + vbYesNo, "Would you like to play again?")
                 If Goldendisplay = vbNo Then
                     End
                 ElseIf Goldendisplay = vbYes Then
