@@ -157,7 +157,7 @@ Public Class player
         ' question within the same move.
         If lev = 1 And level = 0 And x >= 134 And x < 275 Then
             'sets the starting position of the player background changes if you go back or you get a question wrong depending on if you go back
-            Form1.txtlevel.Text = CStr(1)
+            Form1.txtlevel.Text = 1
             x = 134
             aboard.Draw(g)
             Draw(g)
@@ -200,7 +200,7 @@ Public Class player
         'questions 2 plank of question
         If lev = 2 And level = 0 And x >= 275 And x < 415 Then
             'sets the starting position of the player when it gets to question 2 if it goes back, answers question wrong and it sends them back. is also doesn't move the person to the next question until they get it right.
-            Form1.txtlevel.Text = CStr(1)
+            Form1.txtlevel.Text = 1
             x = 275
             aboard.Draw(g)
             Draw(g)
@@ -242,7 +242,7 @@ Public Class player
         'questions 3 plank of question
         If lev = 3 And level = 0 And x >= 415 And y - 140 And x > 415 Then
             'sets the starting position of the player when it gets to question 3 if it goes back, answers question wrong and it sends them back. is also doesn't move the person to the next question until they get it right.
-            Form1.txtlevel.Text = CStr(1)
+            Form1.txtlevel.Text = 1
             x = 415
             aboard.Draw(g)
             Draw(g)
