@@ -510,16 +510,16 @@ Public Class player
 
             Dim value11 As Integer = CInt(10 * Rnd()) + 1
             Dim value12 As Integer = CInt(10 * Rnd()) + 1
-            Dim sum10 As Integer = value11 * value12
+            Dim sum9 As Integer = value11 * value12
 
             'checks the answer given is correct or not, if it is continues the game else it sends the user wraning sending them back to the start the user gets lives taken away each time they get a question wrong.
             Dim strInput As String = InputBox("what is " & value11 & " x " & value12 & " ?", "Question1 9")
             Dim tempInput As Integer
-            If String.IsNullOrEmpty(strInput) OrElse Not Integer.TryParse(strInput, tempInput) OrElse tempInput <> sum10 Then
+            If String.IsNullOrEmpty(strInput) OrElse Not Integer.TryParse(strInput, tempInput) OrElse tempInput <> sum9 Then
 
                 Form1.Txtlives.Text -= 1
                 Form1.Txttreasure.Text -= 60
-                MsgBox("Correct answer is: " & sum10 & ", Your going back!", vbOKOnly, "Question1 9")
+                MsgBox("Correct answer is: " & sum9 & ", Your going back!", vbOKOnly, "Question1 9")
                 If Form1.Txtlives.Text = 0 Then
                     MsgBox("No lives left: You Scored" & Form1.Txttreasure.Text & " Gold!", vbOKOnly, "Game Over")
                     MsgBox("Cick ok the end game", vbOKOnly, "Game Over")
