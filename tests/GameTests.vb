@@ -1,6 +1,7 @@
 ''' <summary>
-''' One test for each job in JOBS.md, through Form1's default instance, Board, door and player as the
-''' program joins them, and the real InputBox and MsgBox dialogs; then the rules those jobs rest on.
+''' One test for each thing the game lets a player do, through Form1's default instance, Board, door
+''' and player as the program joins them, and the real InputBox and MsgBox dialogs; then the rules
+''' they rest on.
 ''' </summary>
 Public Class GameTests
     Private Shared ReadOnly Property Form1 As Game.Form1
